@@ -42,7 +42,7 @@ Public Class Frm画像Demo_Image
         ' クリップボードから貼り付ける
         Dim idata As IDataObject = Clipboard.GetDataObject()
         ' With no bitmap on the clipboard nothing is saved, yet the form still closes.
-        If idata.GetDataPresent(DataFormats.Bitmap) = True Then
+        If idata IsNot Nothing AndAlso idata.GetDataPresent(DataFormats.Bitmap) = True Then
             '取得したデータをイメージファイルへ
             Dim b As Bitmap = CType(idata.GetData(DataFormats.Bitmap), Bitmap)
 

@@ -35,7 +35,6 @@ Partial Class Frm画像Demo_設定
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(800, 573)
         Me.Controls.Add(Me.CntFP)
-        Me.Enabled = False
         Me.KeyPreview = True
         Me.Name = "Frm画像demo_設定"
         Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Hide

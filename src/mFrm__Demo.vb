@@ -286,7 +286,8 @@ Public Class mFrm画像Demo
     End Sub
 
     ''' <summary>
-    ''' Only key 1 (close) and key 12 (create) do anything here. Other key numbers are ignored.
+    ''' Key 1 closes, key 12 creates and key 17 opens the settings screen. Other key numbers are
+    ''' ignored.
     ''' </summary>
     Private Sub CntFP_cntFkey_Down(ByVal e As Integer) Handles CntFP.cntFkey_Down
 
@@ -300,6 +301,10 @@ Public Class mFrm画像Demo
         ElseIf (e = 12) Then
             '実行ボタン
             Call sub画像作成処理()
+        ElseIf (e = F設定) Then
+            '設定画面
+            Dim objSettei As New Frm画像Demo_設定
+            objSettei.ShowDialog()
         Else
 
         End If
