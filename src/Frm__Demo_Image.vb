@@ -4,10 +4,10 @@ Imports System.Drawing.Imaging
 
 Public Class Frm画像Demo_Image
     Private Sub Frm画像Demo_Image_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' The streams stay open because an image read with Image.FromStream needs its stream for
-        ' as long as the image is in use.
-        Dim fsBack As New FileStream(gstrBackImage, FileMode.Open, FileAccess.Read)
-        Dim fsFront As New FileStream(gstrFrontImage, FileMode.Open, FileAccess.Read)
+        ' The files are read into memory, so they are not kept open. The memory streams stay with
+        ' the images because an image read with Image.FromStream needs its stream while in use.
+        Dim fsBack As New MemoryStream(File.ReadAllBytes(gstrBackImage))
+        Dim fsFront As New MemoryStream(File.ReadAllBytes(gstrFrontImage))
 
         lblName.BackColor = gNameBColor
         lblName.ForeColor = gNameFColor
@@ -47,6 +47,7 @@ Public Class Frm画像Demo_Image
             Dim b As Bitmap = CType(idata.GetData(DataFormats.Bitmap), Bitmap)
 
             b.Save(gstrOutFile, ImageFormat.Jpeg)
+            b.Dispose()
         End If
 
     End Sub

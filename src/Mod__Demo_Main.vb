@@ -122,8 +122,7 @@ Module Mod画像Demo_Main
     Public gintLank As Integer
     Public gdtbTanto As New DataTable
     ''' <summary>
-    ''' Both paths are opened with FileMode.Open when the image form loads, so a missing file throws
-    ''' there.
+    ''' Both files are read when the image form loads, so a missing file throws there.
     ''' </summary>
     Public gstrBackImage As String
     Public gstrFrontImage As String

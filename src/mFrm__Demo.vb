@@ -312,6 +312,13 @@ Public Class mFrm画像Demo
         e = 0
 
     End Sub
+
+    Private Sub mFrm画像Demo_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        ' The window's close button also closes the connection that this form opened itself.
+        If gblnDBOpen Then
+            gobjCommDB.mcnnMate.Close()
+        End If
+    End Sub
     Private Sub sub画像作成処理()
 
         If gintMode = 0 Then
@@ -415,7 +422,8 @@ Public Class mFrm画像Demo
             gstrOutFile = "\MATE\画像\Out\" & strDate & "_" & strSYOHN & ".jpg"
 
             ' The loop waits for this modal dialog before moving on. The same form instance is
-            ' shown again for each product, with the globals above set fresh each time.
+            ' shown again for each product, with the globals above set fresh each time, and is
+            ' disposed after the last one.
             objImage.ShowDialog()
 
 
@@ -424,6 +432,7 @@ Public Class mFrm画像Demo
         CntFP.cntsubFP_Disp(5)
         CntFP.Refresh()
 
+        objImage.Dispose()
         objImage = Nothing
     End Sub
 
@@ -519,6 +528,7 @@ Public Class mFrm画像Demo
         CntFP.mcntFPstrMsg = "画像作成終了しました。"
         CntFP.cntsubFP_Disp(5)
         CntFP.Refresh()
+        objImage.Dispose()
         objImage = Nothing
 
     End Sub
@@ -580,8 +590,9 @@ Public Class mFrm画像Demo
             lblName.BackColor = Color.Transparent
             gNameBColor = Color.Transparent
         Else
-            ' Checking the box has already overwritten gNameBColor with Transparent, so unchecking
-            ' it shows Transparent again until a new colour is picked.
+            ' Checking the box overwrote gNameBColor with Transparent, so unchecking it takes back
+            ' the colour that the button still shows.
+            gNameBColor = btnNameBColor.BackColor
             lblName.BackColor = gNameBColor
         End If
     End Sub
@@ -636,8 +647,9 @@ Public Class mFrm画像Demo
             lblUkin.BackColor = Color.Transparent
             gUkinBColor = Color.Transparent
         Else
-            ' Like the name item, unchecking shows Transparent again until a new colour is picked,
+            ' Like the name item, unchecking takes back the colour that the button still shows,
             ' because checking overwrote gUkinBColor.
+            gUkinBColor = btnUkinBColor.BackColor
             lblUkin.BackColor = gUkinBColor
         End If
 

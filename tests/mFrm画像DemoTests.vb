@@ -25,7 +25,7 @@ Public Class mFrm画像DemoTests
             "<M_BUMON><KAISYA>7</KAISYA><BUMON_CD>5</BUMON_CD><BUMON_NM>和菓子</BUMON_NM></M_BUMON></MATE>")
     End Sub
 
-    '画像は幅で見分ける。No_2～No_5 と 99002.jpg、99003.jpg は無い。画像画面がファイルを開いたままにするので一度だけ作る
+    '画像は幅で見分ける。No_2～No_5 と 99002.jpg、99003.jpg は無い。画像は一度だけ作る
     Shared Sub New()
         IO.Directory.CreateDirectory(IN_PATH)
         For Each strName As String In {"No_2", "No_3", "No_4", "No_5", "99002", "99003"}
