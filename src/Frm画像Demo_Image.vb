@@ -6,8 +6,8 @@ Public Class Frm画像Demo_Image
     Private Sub Frm画像Demo_Image_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The files are read into memory, so they are not kept open. The memory streams stay with
         ' the images because an image read with Image.FromStream needs its stream while in use.
-        Dim fsBack As New MemoryStream(File.ReadAllBytes(gstrBackImage))
-        Dim fsFront As New MemoryStream(File.ReadAllBytes(gstrFrontImage))
+        Dim msBack As New MemoryStream(File.ReadAllBytes(gstrBackImage))
+        Dim msFront As New MemoryStream(File.ReadAllBytes(gstrFrontImage))
 
         lblName.BackColor = gNameBColor
         lblName.ForeColor = gNameFColor
@@ -16,8 +16,8 @@ Public Class Frm画像Demo_Image
         lblUKIN.ForeColor = gUkinFColor
         lblUKIN.Font = gUkinFont
 
-        Me.BackgroundImage = Image.FromStream(fsBack)
-        PicFront.Image = Image.FromStream(fsFront)
+        Me.BackgroundImage = Image.FromStream(msBack)
+        PicFront.Image = Image.FromStream(msFront)
 
         lblName.Text = gstrSyohnName
         ' The doubled backslash gives a literal leading backslash, so 12000 shows as \12,000.

@@ -51,7 +51,7 @@ Public Class mFrm画像Demo
         gintIni端末 = gobjCommDB.Xml初期設定.Xml端末
         gstrIni端末名称 = gobjCommDB.Xml初期設定.Xml端末名称
         glngIni担当者 = gobjCommDB.Xml初期設定.Xml担当者
-        gintInt複数起動 = gobjCommDB.Xml初期設定.Xml複数起動
+        gintIni複数起動 = gobjCommDB.Xml初期設定.Xml複数起動
         gstrIniオラクル = gobjCommDB.Xml初期設定.Xmlオラクル
         gstrIniCSV_READ_PATH = gobjCommDB.Xml初期設定.XmlCSV_READ_PATH
         gstrIniCSV_READ_PATHLast = gobjCommDB.Xml初期設定.XmlCSV_READ_PATHLast
@@ -117,8 +117,8 @@ Public Class mFrm画像Demo
         CntFP.mcntFPcolFColor(17) = Color.Black 'ボタンの色()
 
         ' Keeps a copy of which function keys 1 to 24 are enabled. mFkey(0) is never filled.
-        For lngi As Integer = 1 To 24
-            mFkey(lngi) = CntFP.mcntFPintF_FUNC(lngi)
+        For intI As Integer = 1 To 24
+            mFkey(intI) = CntFP.mcntFPintF_FUNC(intI)
         Next
 
         CntFP.cntsubFP_Disp(1)
@@ -247,7 +247,7 @@ Public Class mFrm画像Demo
 
     Private Sub SubFROM_Shown_GO(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
-    Private Sub Frm画像demo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub mFrm画像Demo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
 
         If e.KeyCode = Keys.ShiftKey Then
             CntFP.cntsubFP_Disp(2)
@@ -263,7 +263,7 @@ Public Class mFrm画像Demo
     ''' Releasing Shift brings back page 1 of the key panel, which Shift down switched to page 2.
     ''' Every key up is marked handled.
     ''' </summary>
-    Private Sub FrmMt1003_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
+    Private Sub mFrm画像Demo_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
         '======================================================================
         '機能      : キー離し処理（ファンクションキーを押す）
         '戻り値    : なし
@@ -604,7 +604,7 @@ Public Class mFrm画像Demo
         If (ColorDL.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
             gUkinFColor = ColorDL.Color
             btnUkinFColor.BackColor = gUkinFColor
-            lblUkin.ForeColor = gUkinFColor
+            lblUKIN.ForeColor = gUkinFColor
         Else
 
         End If
@@ -620,7 +620,7 @@ Public Class mFrm画像Demo
             If (ColorDL.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
                 gUkinBColor = ColorDL.Color
                 btnUkinBColor.BackColor = gUkinBColor
-                lblUkin.BackColor = gUkinBColor
+                lblUKIN.BackColor = gUkinBColor
             Else
 
             End If
@@ -636,7 +636,7 @@ Public Class mFrm画像Demo
         If FontDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
             gUkinFont = FontDialog1.Font
-            lblUkin.Font = gUkinFont
+            lblUKIN.Font = gUkinFont
 
         End If
     End Sub
@@ -644,13 +644,13 @@ Public Class mFrm画像Demo
     Private Sub chkUkin_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkUkin.CheckedChanged
 
         If chkUkin.Checked Then
-            lblUkin.BackColor = Color.Transparent
+            lblUKIN.BackColor = Color.Transparent
             gUkinBColor = Color.Transparent
         Else
             ' Like the name item, unchecking takes back the colour that the button still shows,
             ' because checking overwrote gUkinBColor.
             gUkinBColor = btnUkinBColor.BackColor
-            lblUkin.BackColor = gUkinBColor
+            lblUKIN.BackColor = gUkinBColor
         End If
 
     End Sub
