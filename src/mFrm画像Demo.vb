@@ -95,26 +95,26 @@ Public Class mFrm画像Demo
 
         CntFP.mcntFP_Init()
         CntFP.mcntFPintF_FUNC(0) = True
-        CntFP.mcntFPintF_FUNC(1) = True '機能の有効化()
-        CntFP.mcntFPstrL_NAME(1) = "F" & 1 '機能名()
-        CntFP.mcntFPstrB_NAME(1) = "戻る" '機能の説明()
-        CntFP.mcntFPcolBColor(1) = Color.LightCoral 'ボタンの色()
-        CntFP.mcntFPcolFColor(1) = Color.Black 'ボタンの色()
-        CntFP.mcntFPintF_FUNC(12) = True '機能の有効化()
-        CntFP.mcntFPstrL_NAME(12) = "F" & 12 '機能名()
-        CntFP.mcntFPstrB_NAME(12) = "実行" '機能の説明()
-        CntFP.mcntFPcolBColor(12) = Color.White 'ボタンの色()
-        CntFP.mcntFPcolFColor(12) = Color.Green 'ボタンの色()
-        CntFP.mcntFPintF_FUNC(13) = True '機能の有効化()
-        CntFP.mcntFPstrL_NAME(13) = "F" & 1 '機能名()
-        CntFP.mcntFPstrB_NAME(13) = "担当者" '機能の説明()
-        CntFP.mcntFPcolBColor(13) = Color.LightGray 'ボタンの色()
-        CntFP.mcntFPcolFColor(13) = Color.Black 'ボタンの色()
-        CntFP.mcntFPintF_FUNC(17) = True '機能の有効化()
-        CntFP.mcntFPstrL_NAME(17) = "F" & 17 '機能名()
-        CntFP.mcntFPstrB_NAME(17) = "設定" '機能の説明()
-        CntFP.mcntFPcolBColor(17) = Color.LightGray 'ボタンの色()
-        CntFP.mcntFPcolFColor(17) = Color.Black 'ボタンの色()
+        CntFP.mcntFPintF_FUNC(F戻る) = True '機能の有効化()
+        CntFP.mcntFPstrL_NAME(F戻る) = "F" & 1 '機能名()
+        CntFP.mcntFPstrB_NAME(F戻る) = "戻る" '機能の説明()
+        CntFP.mcntFPcolBColor(F戻る) = Color.LightCoral 'ボタンの色()
+        CntFP.mcntFPcolFColor(F戻る) = Color.Black 'ボタンの色()
+        CntFP.mcntFPintF_FUNC(F実行) = True '機能の有効化()
+        CntFP.mcntFPstrL_NAME(F実行) = "F" & 12 '機能名()
+        CntFP.mcntFPstrB_NAME(F実行) = "実行" '機能の説明()
+        CntFP.mcntFPcolBColor(F実行) = Color.White 'ボタンの色()
+        CntFP.mcntFPcolFColor(F実行) = Color.Green 'ボタンの色()
+        CntFP.mcntFPintF_FUNC(F担当) = True '機能の有効化()
+        CntFP.mcntFPstrL_NAME(F担当) = "F" & 1 '機能名()
+        CntFP.mcntFPstrB_NAME(F担当) = "担当者" '機能の説明()
+        CntFP.mcntFPcolBColor(F担当) = Color.LightGray 'ボタンの色()
+        CntFP.mcntFPcolFColor(F担当) = Color.Black 'ボタンの色()
+        CntFP.mcntFPintF_FUNC(F設定) = True '機能の有効化()
+        CntFP.mcntFPstrL_NAME(F設定) = "F" & 17 '機能名()
+        CntFP.mcntFPstrB_NAME(F設定) = "設定" '機能の説明()
+        CntFP.mcntFPcolBColor(F設定) = Color.LightGray 'ボタンの色()
+        CntFP.mcntFPcolFColor(F設定) = Color.Black 'ボタンの色()
 
         ' Keeps a copy of which function keys 1 to 24 are enabled. mFkey(0) is never filled.
         For intI As Integer = 1 To 24
@@ -291,14 +291,14 @@ Public Class mFrm画像Demo
     ''' </summary>
     Private Sub CntFP_cntFkey_Down(ByVal e As Integer) Handles CntFP.cntFkey_Down
 
-        If e = 1 Then
-            'Shift+F1
+        If e = F戻る Then
+            '戻るボタン
             If gblnDBOpen Then
                 gobjCommDB.mcnnMate.Close()
             End If
             Me.DialogResult = DialogResult.Cancel
             Me.Close()
-        ElseIf (e = 12) Then
+        ElseIf (e = F実行) Then
             '実行ボタン
             Call sub画像作成処理()
         ElseIf (e = F設定) Then
