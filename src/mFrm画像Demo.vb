@@ -214,7 +214,6 @@ Public Class mFrm画像Demo
     End Sub
 
     Private Sub mFrm画像Demo_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
-        Dim strMsg As String = Nothing
 
         ' The shop, product and department objects must share the common connection before F12
         ' runs, because both creation routines query through gobjSYOHN and gobjBUMON.
@@ -338,7 +337,6 @@ Public Class mFrm画像Demo
     ''' </summary>
     Private Sub sub画像作成_売れ筋()
         Dim objImage As New Frm画像Demo_Image
-        Dim msg As String
         Dim intFlag As Integer = 1
         Dim Bar As Integer
 
@@ -444,7 +442,6 @@ Public Class mFrm画像Demo
     Private Sub sub画像作成_おすすめ()
 
         Dim objImage As New Frm画像Demo_Image
-        Dim msg As String
         Dim intFlag As Integer = 1
         Dim Bar As Integer
 
