@@ -26,7 +26,7 @@ Module Mod画像Demo_Main
     Public gobjPassWord As New cls共通.mFrmPassWord
     Public gobjSYOHN As New clsSYOHN.mclsSYOHN
     Public gobjBUMON As New clsBUMON.mclsBUMON
-    'UI-02 Fkey用
+    'Fkey用
     Public Const F戻る As Integer = 1
     ''' <summary>
     ''' Slot numbers on the function-key panel, which has slots 1 to 24. Inside Frm画像Demo_設定, F中止
